@@ -1,0 +1,4 @@
+Partial Class MenuPage
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,294 @@
+Imports System.IO
+Imports System.Xml
+Imports ReturnForm52.Connection_quality
+Imports ReturnForm52.ConnectState
+
+Partial Public Class MenuPage
+    Inherits System.Windows.Forms.Form
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim CN As String = String.Empty
+        Dim HashingAlgorithm As String = String.Empty
+        Dim IsIssuerCertValid As Object = String.Empty
+        Dim ThumbPrint As Object = String.Empty
+        Dim SerialNo As Object = String.Empty
+        Dim PublicKeyAlgorithm As Object = String.Empty
+        Dim IsRegistered As Boolean = False
+        Dim TAN As String = String.Empty
+        Dim IsSigned As Boolean
+        lblIsValid.Text = "False"
+        If Len(Trim(txtXMLFold.Text)) = 0 Then
+            MsgBox("Please Select XML Folder")
+            Exit Sub
+        End If
+        If CheckBox2.Checked = True Then
+            IsSigned = True
+            If CmbPendingDigiSign.SelectedIndex <> 0 Then
+                Dim PendingValidatedTo As System.DateTime
+                Dim PendingValidatedFrom As System.DateTime
+                Dim cert As CAPICOM.Certificate
+                Dim AllItems As Object
+                Dim Pends As Object
+                AllItems = New List(Of ListItem)()
+                Dim csCert As New CAPICOM.Certificate()
+                Dim csStore As New CAPICOM.Store()
+                Pends = New List(Of ListItem)()
+                AllItems.Add(New ListItem(0, "Select"))
+                csStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
+                For Each cert In csStore.Certificates
+                    csCert = cert
+                    CN = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                    If Trim(CmbPendingDigiSign.SelectedItem.text) = Trim(CN) And Trim(CmbPendingDigiSign.SelectedItem.value) = cert.SerialNumber & "," & cert.Thumbprint.ToString() Then
+                        PendingValidatedFrom = CDate(cert.ValidFromDate().ToString())
+                        PendingValidatedTo = CDate(cert.ValidToDate().ToString())
+                        ThumbPrint = cert.Thumbprint.ToString()
+                        SerialNo = cert.SerialNumber()
+                        IsIssuerCertValid = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
+                        PublicKeyAlgorithm = cert.PublicKey().Algorithm.FriendlyName()
+                        HashingAlgorithm = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                    End If
+                Next
+                csStore.Close()
+            Else
+                MsgBox("Please Select Digital Certificate")
+                Exit Sub
+            End If
+        Else
+            IsSigned = False
+        End If
+        txtmsg1.Text = ""
+        If FileUploadRef.IsUpdatedTool("LOADFORM52XMLFILE", ToolVersion) = False Then
+            If MsgBox("New Version of Tool is available.This version of Tool may not be supported for Existing Returns." & vbCrLf & "Click YES to continue with this version and NO to abort.", vbYesNo) = vbNo Then
+                txtmsg1.Text = "File Upload has been Aborted."
+                Exit Sub
+            End If
+        End If
+
+        Dim di As New IO.DirectoryInfo(Trim(txtXMLFold.Text))
+        Dim aryFi As IO.FileInfo
+        Dim diar1() As IO.FileInfo = di.GetFiles("*.xml")
+        Dim RetStr1 As String
+        Dim XMLDoc As Xml.XmlDocument
+        Dim Filename As String = String.Empty
+        Filename = txtURcpt.Text
+
+        If Me.GroupBoxCSC.Visible = True Then
+            IsRegistered = True
+            lblIsValid.Text = "True"
+        Else
+            lblmsg.Text = String.Empty
+            IsRegistered = False
+            lblIsValid.Text = "False"
+        End If
+        If Me.GroupBoxFC.Visible = True Then
+            IsRegistered = True
+            lblIsValid.Text = "True"
+        End If
+
+        For Each aryFi In diar1
+            If UCase(aryFi.Name) = "FORM52ANNEXURE1.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure1", "Form LII Annexure 1", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE2.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure2", "Form LII Annexure 2", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE3.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure3", "Form LII Annexure 3", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE4.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure4", "Form LII Annexure 4", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE5.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5", "Form LII Annexure 5", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE5A.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5a", "Form LII Annexure 5a", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE6.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure6", "Form LII Annexure 6", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE7.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure7", "Form LII Annexure 7", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE8A.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8a", "Form LII Annexure 8a", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE8B.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8b", "Form LII Annexure 8b", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURE8C.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8c", "Form LII Annexure 8c", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+
+            If UCase(aryFi.Name) = "FORM52ANNEXURE8D.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8d", "Form LII Annexure 8d", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXUREA.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureA", "Form LII Annexure A", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXUREB.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureB", "Form LII Annexure B", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXUREC.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureC", "Form LII Annexure C", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXURED.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureD", "Form LII Annexure D", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52ANNEXUREE.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureE", "Form LII Annexure E", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52COMMAGENT.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52CommAgent", "Form LII Comm Agent", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+            If UCase(aryFi.Name) = "FORM52BRANCHDETAIL.XML" Then
+                RetStr1 = String.Empty
+                XMLDoc = New Xml.XmlDocument()
+                XMLDoc.Load(aryFi.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52BranchDetail", "Form LII Branch Detail", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+            End If
+        Next
+        lblIsValid.Text = "False"
+
+    End Sub
+
+    Public Function UploadXMLFiles(ByVal XMLDOC As Xml.XmlDocument, ByVal RcptNo As String, ByVal DealerPWD As String, ByVal TableName As String, ByVal ColumnName As String, ByVal SheetName As String, ByVal ToolVersion As String, ByVal IsDigitallySigned As Boolean, ByVal ThumbPrint As String, ByVal CN As String, ByVal SerialNo As String) As String
+
+        Dim RetMsg As String = String.Empty
+        Dim Filename As String = String.Empty
+        Dim HashKey As String = ""
+        Dim NewRetStr As String
+        Dim SaltKey As String
+        Try
+            Dim xmlNode As XmlElement
+            Dim xmlNodeList As XmlNodeList
+            xmlNode = XMLDOC.DocumentElement
+            xmlNodeList = xmlNode.GetElementsByTagName("Record")
+
+            SaltKey = RandomNumber(100000, 999999)
+
+            If (lblIsValid.Text = "False") Or IsValid = False Then
+                Filename = xmlNodeList(0).ChildNodes(0).InnerText.Trim
+                HashKey = UCase(GetMD5Hash(LCase(GetMD5Hash(IIf(String.IsNullOrEmpty(DealerPWD), "", DealerPWD) & Filename)) & SaltKey))
+
+                If GroupBoxFC.Visible = True Then
+                    HashKey = UCase(GetMD5Hash(LCase(GetMD5Hash(txtFCUP_UserId.Text & txtFCUP_Pwd.Text)) & SaltKey))
+                End If
+
+            End If
+            NewRetStr = FileUploadRef.New_UploadRemXmlFile_Form52(XMLDOC, Trim(RcptNo), TableName, ColumnName, ToolVersion, IIf(String.IsNullOrEmpty(HashKey), "-", HashKey), SaltKey, CBool(lblIsValid.Text), IsDigitallySigned, ThumbPrint, CN, SerialNo)
+            RetMsg = ">> " & SheetName & " : " & NewRetStr & vbCrLf
+
+            If UCase(NewRetStr) = "SUCCESS" Then
+                lblIsValid.Text = "True"
+            End If
+        Catch ex As Exception
+            RetMsg = ex.Message.ToString()
+        End Try
+        UploadXMLFiles = RetMsg
+
+    End Function
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        FolderBrowserDialog1.RootFolder = System.Environment.SpecialFolder.Desktop
+        If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            txtXMLFold.Text = FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
+
+    Public Function GetCertificateItems() As List(Of ListItem)
+        Dim AllItems = New List(Of ListItem)()
+        Dim csCert As New CAPICOM.Certificate()
+        Dim csStore As New CAPICOM.Store()
+        Dim Pends = New List(Of ListItem)()
+        Dim str As String
+        Dim ThumbPrint As String
+        Dim SerialNo As String
+        AllItems.Add(New ListItem(0, "Select"))
+        csStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
+
+        For Each cert As CAPICOM.Certificate In csStore.Certificates
+            str = String.Empty
+            ThumbPrint = String.Empty
+            SerialNo = String.Empty
+            csCert = cert
+            str = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+            ThumbPrint = cert.Thumbprint.ToString()
+            SerialNo = cert.SerialNumber()
+            AllItems.Add(New ListItem(SerialNo & "," & ThumbPrint, str))
+        Next
+        csStore.Close()
+        GetCertificateItems = AllItems
+    End Function
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If (CheckBox1.Checked = True) Then
+            CMBNew_DigiSign.Enabled = True
+        Else
+            CMBNew_DigiSign.Enabled = False
+        End If
+    End Sub
+
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If (CheckBox2.Checked = True) Then
+            CmbPendingDigiSign.Enabled = True
+
+        Else
+            CmbPendingDigiSign.Enabled = False
+        End If
+
+    End Sub
+End Class

@@ -1,0 +1,202 @@
+Imports Ionic.Zip
+
+Partial Public Class MenuPage
+    Inherits System.Windows.Forms.Form
+
+    Private Sub btnRptAck_Click(sender As System.Object, e As System.EventArgs) Handles btnRptAck.Click
+        Dim ReceiptNo As Object
+        Dim Reports As Reports = New Reports
+        Dim My_DataSet As DataSet = New DataSet
+
+        If GotInternet() = False Then
+            MsgBox("You are NOT connected to Internet")
+            Exit Sub
+        End If
+
+        If (txtRptReceiptNo.Text.Length <> 14) Or (IsNumeric(txtRptReceiptNo.Text) = False) Then
+            MsgBox("Invalid Receipt No.")
+            Exit Sub
+        End If
+
+        Dim strRandom As String = RandomNumber(100000, 999999)
+        Dim NfcId As String = txtRptNFCID.Text
+        Dim ReceiptASNotHashed As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtRptNFCpwd.Text & NfcId)) & strRandom))
+
+        ReceiptNo = Me.txtRptReceiptNo.Text
+
+        If My_DataSet.Tables.Contains("Data") Then
+            If My_DataSet.Tables(0).Rows.Count > 0 Then
+
+                Reports.FC_PrintAckReceipt(My_DataSet, ReceiptNo, txtRptNFCID.Text)
+                MessageBox.Show("Report Has been saved on your Desktop.!!")
+
+            End If
+
+        Else
+            MessageBox.Show("Records Not Found...!!!")
+        End If
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBMonth.CheckedChanged
+        FC_ComboMonth.SelectedIndex = 0
+        FC_ComboMonth.Enabled = True
+        FC_ComboQuarter.Enabled = False
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBQuarter.CheckedChanged
+        FC_ComboQuarter.SelectedIndex = 0
+        FC_ComboMonth.Enabled = False
+        FC_ComboQuarter.Enabled = True
+    End Sub
+
+    Private Sub RadioButton3_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBYear.CheckedChanged
+        FC_ComboMonth.SelectedIndex = 0
+        FC_ComboQuarter.SelectedIndex = 0
+        FC_ComboMonth.Enabled = False
+        FC_ComboQuarter.Enabled = False
+    End Sub
+
+    Private Sub lnkFCUP_PrintReport_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        txtRptReceiptNo.Text = lnkFCUP_PrintReport.Name
+        txtRptNFCID.Text = txtFCUP_UserId.Text
+        txtRptNFCpwd.Text = txtFCUP_Pwd.Text
+        TabControl1.SelectTab(TabControl1.SelectedIndex + 1)
+    End Sub
+
+    Private Sub FCRC_RBDigitisedNo_CheckedChanged(sender As System.Object, e As System.EventArgs)
+        txtFCRC_ExpectedNoRec.Text = 0
+        txtFCRC_ExpectedNoRec.Enabled = False
+        FCRC_DatePicker.Enabled = False
+        FCRC_DatePicker.Value = Date.Now
+    End Sub
+
+    Private Sub FCRC_RBDigitisedYes_CheckedChanged(sender As System.Object, e As System.EventArgs)
+        txtFCRC_ExpectedNoRec.Text = ""
+        txtFCRC_ExpectedNoRec.Enabled = True
+        FCRC_DatePicker.Enabled = True
+    End Sub
+
+    Private Sub btn_registerdc_Click(sender As System.Object, e As System.EventArgs)
+        Dim subjectName As String = String.Empty
+        Dim ValidFromDate As Date
+        Dim ValidToDate As Date
+        Dim myThumbprint As String
+        Dim myDNAM As String
+        Dim MySerial As String
+        Dim PubKeyAlgorithm As String
+        Dim validfrom As Object
+        Dim validto As Object
+
+        If Me.ComboBox4.SelectedIndex = 0 Then
+            MsgBox("Please Select Digital Certificate")
+            Exit Sub
+        End If
+
+        Dim strRandom As String = RandomNumber(100000, 999999)
+        Dim HASH2SHA As String = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtDCPwd.Text + Me.txt_tindr.Text)) & strRandom))
+
+        If Not Me.ComboBox4.SelectedIndex = 0 Then
+            Dim DigitalCertificateList As Object = New List(Of ListItem)
+            Dim signedCertificate As New CAPICOM.Certificate()
+            Dim certStore As New CAPICOM.Store()
+            Dim certList As Object
+            certList = New List(Of ListItem)
+
+            DigitalCertificateList.Add(New ListItem(0, "Select"))
+
+            certStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
+
+            For Each Cert As CAPICOM.Certificate In certStore.Certificates
+                signedCertificate = Cert
+                subjectName = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                If Trim(Me.ComboBox4.SelectedItem.text) = Trim(subjectName) And _
+                   Trim(Me.ComboBox4.SelectedItem.value) = Cert.SerialNumber & "," & Cert.Thumbprint.ToString Then
+
+                    label39.Text = subjectName.ToString
+
+                    label42.Text = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
+
+                    label44.Text = Cert.ValidFromDate.ToString
+                    label48.Text = Cert.ValidToDate.ToString
+                    label49.Text = Cert.Thumbprint.ToString
+                    ValidFromDate = CDate(Cert.ValidFromDate.ToString)
+                    ValidToDate = CDate(Cert.ValidToDate.ToString)
+                    MyThumbprint = Cert.Thumbprint.ToString
+                    MySerial = Cert.SerialNumber
+                    myDNAM = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
+                    PubKeyAlgorithm = Cert.PublicKey().Algorithm.FriendlyName
+                End If
+            Next
+
+            certStore.Close()
+
+        Else
+            MsgBox("Please Select Digital Certificate")
+            Exit Sub
+        End If
+
+        validfrom = String.Empty
+        validto = String.Empty
+
+        validfrom = ValidFromDate.Month & "/" & ValidFromDate.Day & "/" & ValidFromDate.Year
+        validto = ValidToDate.Month & "/" & ValidToDate.Day & "/" & ValidToDate.Year
+
+        MsgBox(FileUploadRef.RegDigitalSign(txt_tindr.Text, HASH2SHA, strRandom, label39.Text, MyThumbprint, myDNAM, MySerial, validfrom, validto, "", PubKeyAlgorithm))
+
+
+    End Sub
+
+    Private Sub ComboBox4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+
+        If CInt(ComboBox4.SelectedIndex) <> 0 Then
+
+            Dim DigitalCertificateList As Object = New List(Of ListItem)
+
+            Dim signedCertificate As New CAPICOM.Certificate()
+            Dim certStore As New CAPICOM.Store()
+
+            Dim certList As Object
+            certList = New List(Of ListItem)
+
+            label39.Text = String.Empty
+            label42.Text = String.Empty
+            label44.Text = String.Empty
+            label48.Text = String.Empty
+            label49.Text = String.Empty
+            btn_registerdc.Enabled = False
+
+            DigitalCertificateList.Add(New ListItem(0, "Select"))
+
+            certStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
+
+            For Each Cert As CAPICOM.Certificate In certStore.Certificates
+
+                Dim subjectName As String = String.Empty
+                Dim thumbprint As String = String.Empty
+                Dim serial As String = String.Empty
+
+                signedCertificate = Cert
+                subjectName = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                thumbprint = Cert.Thumbprint.ToString
+                serial = Cert.SerialNumber
+                If Trim(Me.ComboBox4.SelectedItem.text) = Trim(subjectName) And _
+                   Trim(Me.ComboBox4.SelectedItem.value) = serial & "," & thumbprint Then
+                    label39.Text = subjectName.ToString
+                    label42.Text = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
+                    label44.Text = Cert.ValidFromDate.ToString
+                    label48.Text = Cert.ValidToDate.ToString
+                    label49.Text = Cert.Thumbprint.ToString
+                    btn_registerdc.Enabled = True
+
+                End If
+            Next
+
+            certStore.Close()
+
+        End If
+    End Sub
+
+    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
+
+    End Sub
+End Class
