@@ -28,7 +28,7 @@ Partial Public Class MenuPage
             GridData.Show()
             ' The sheet name here, the one in the query and the RowErr/ColErr pair must all refer
             ' to the same annexure.
-            GridData.LoadDatagrid(dt, "Annexure_8d", Validate.RowErrAnnx8d, Validate.ColErrAnnx8d)
+            GridData.LoadDatagrid(dt, "Annexure_8d", ReturnForm52.Validate.RowErrAnnx8d, ReturnForm52.Validate.ColErrAnnx8d)
         Catch ex As Exception
             ' Every failure, including one from the grid, ends in this message, and the exception
             ' detail is dropped.
@@ -45,7 +45,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             LinkAnnxA.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "Annexure_a", Validate.RowErrAnnxA, Validate.ColErrAnnxA)
+            GridData.LoadDatagrid(dt, "Annexure_a", ReturnForm52.Validate.RowErrAnnxA, ReturnForm52.Validate.ColErrAnnxA)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -59,7 +59,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             LinkAnnxB.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "Annexure_b", Validate.RowErrAnnxB, Validate.ColErrAnnxB)
+            GridData.LoadDatagrid(dt, "Annexure_b", ReturnForm52.Validate.RowErrAnnxB, ReturnForm52.Validate.ColErrAnnxB)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -73,7 +73,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             LinkAnnxC.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "Annexure_c", Validate.RowErrAnnxC, Validate.ColErrAnnxC)
+            GridData.LoadDatagrid(dt, "Annexure_c", ReturnForm52.Validate.RowErrAnnxC, ReturnForm52.Validate.ColErrAnnxC)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -87,7 +87,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             LinkAnnxD.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "Annexure_d", Validate.RowErrAnnxD, Validate.ColErrAnnxD)
+            GridData.LoadDatagrid(dt, "Annexure_d", ReturnForm52.Validate.RowErrAnnxD, ReturnForm52.Validate.ColErrAnnxD)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -101,7 +101,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             LinkAnnxE.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "Annexure_e", Validate.RowErrAnnxE, Validate.ColErrAnnxE)
+            GridData.LoadDatagrid(dt, "Annexure_e", ReturnForm52.Validate.RowErrAnnxE, ReturnForm52.Validate.ColErrAnnxE)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -116,7 +116,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             LinkCommAgent.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "CommAgent", Validate.RowErrCommAgent, Validate.ColErrCommAgent)
+            GridData.LoadDatagrid(dt, "CommAgent", ReturnForm52.Validate.RowErrCommAgent, ReturnForm52.Validate.ColErrCommAgent)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -131,7 +131,7 @@ Partial Public Class MenuPage
             dt = SqlDataFunctions.LoadData(OpenFileDialog1.FileName, SQL, "Data")
             Linkbranchdetail.Visible = False
             GridData.Show()
-            GridData.LoadDatagrid(dt, "Branch_Detail", Validate.RowErrBranchDetail, Validate.ColErrBranchDetail)
+            GridData.LoadDatagrid(dt, "Branch_Detail", ReturnForm52.Validate.RowErrBranchDetail, ReturnForm52.Validate.ColErrBranchDetail)
         Catch ex As Exception
             MsgBox("An Error Occured in the application.Please check the data in your excel sheet.If the problem persist,please contact Commercial Taxes Department", MsgBoxStyle.Critical)
             Exit Sub
@@ -142,7 +142,7 @@ Partial Public Class MenuPage
         ' at D:\Return\data.xls gives D:\Return\XML. When that folder is missing, validation is
         ' skipped, txtXml keeps its value and the next tab still opens.
         If Directory.Exists(Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\XML") Then
-            If Not Validate.ValidateExcelData(Trim(Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\XML")) Then
+            If Not ReturnForm52.Validate.ValidateExcelData(Trim(Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\XML")) Then
                 ' A failed validation leaves the user on this tab with txtXml unchanged.
                 Exit Sub
             End If
