@@ -18,7 +18,7 @@ Partial Public Class MenuPage
     ''' The link hides once LoadData succeeds. If LoadData fails, the link stays visible for another
     ''' try.
     ''' </summary>
-    Private Sub LinkAnnx8d_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkAnnx8d_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkAnnx8d.LinkClicked
         Try
             dt.Clear()
             dt.Dispose()
@@ -37,7 +37,7 @@ Partial Public Class MenuPage
         End Try
     End Sub
 
-    Private Sub LinkAnnxA_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkAnnxA_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkAnnxA.LinkClicked
         Try
             dt.Clear()
             dt.Dispose()
@@ -51,7 +51,7 @@ Partial Public Class MenuPage
             Exit Sub
         End Try
     End Sub
-    Private Sub LinkAnnxB_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkAnnxB_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkAnnxB.LinkClicked
         Try
             dt.Clear()
             dt.Dispose()
@@ -93,7 +93,7 @@ Partial Public Class MenuPage
             Exit Sub
         End Try
     End Sub
-    Private Sub LinkAnnxE_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkAnnxE_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkAnnxE.LinkClicked
         Try
             dt.Clear()
             dt.Dispose()
@@ -123,7 +123,7 @@ Partial Public Class MenuPage
         End Try
     End Sub
 
-    Private Sub Linkbranchdetail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub Linkbranchdetail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles Linkbranchdetail.LinkClicked
         Try
             dt.Clear()
             dt.Dispose()
