@@ -121,7 +121,7 @@ Partial Public Class MenuPage
                     lblmsg.Visible = True
                     lblmsg.Text = "Please note down your Receipt Number for any Future References "
                     lblRcptMsg.Text = lblRcptMsg.Text + ">> Main Form : Success" + vbNewLine
-                    lblRcpt.Text = Trim(ReturnXml)
+                    If UCase(Trim(ReturnXml)) <> "SUCCESS" Then lblRcpt.Text = Trim(ReturnXml)
                     Me.IsValid = True
                     lblIsValid.Text = "True"
                 Else

@@ -274,7 +274,7 @@ Partial Public Class MenuPage
         csStore.Close()
         GetCertificateItems = AllItems
     End Function
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If (CheckBox1.Checked = True) Then
             CMBNew_DigiSign.Enabled = True
         Else
@@ -282,7 +282,7 @@ Partial Public Class MenuPage
         End If
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If (CheckBox2.Checked = True) Then
             CmbPendingDigiSign.Enabled = True
 

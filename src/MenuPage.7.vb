@@ -76,7 +76,7 @@ Partial Public Class MenuPage
         FCRC_DatePicker.Enabled = True
     End Sub
 
-    Private Sub btn_registerdc_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btn_registerdc_Click(sender As System.Object, e As System.EventArgs) Handles btn_registerdc.Click
         Dim subjectName As String = String.Empty
         Dim ValidFromDate As Date
         Dim ValidToDate As Date
@@ -146,7 +146,7 @@ Partial Public Class MenuPage
 
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub ComboBox4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
 
         If CInt(ComboBox4.SelectedIndex) <> 0 Then
 

@@ -10,6 +10,8 @@ Public Module UI
 
     Public Function NewMenu(ByVal UserType As String) As ReturnForm52.MenuPage
         Dim Menu As New ReturnForm52.MenuPage()
+        ' The stand-in service that tests/run starts, in place of the department's address.
+        Field(Menu, "FileUploadRef").Url = Environment.GetEnvironmentVariable("RF52_SERVICE")
         Menu.SetUserType(UserType)
         Menu.Show()
         Application.DoEvents()
@@ -39,6 +41,13 @@ Public Module UI
     ''' <summary>Raises the control's click (a LinkLabel's LinkClicked) through its protected On* method.</summary>
     Public Sub Click(ByVal Owner As Control, ByVal Name As String, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Dialog As FileDialog = Nothing, Optional ByVal Choose As String = Nothing)
         Dim Target As Control = Find(Of Control)(Owner, Name)
+        ' As a user must, first bring up the tab page that holds the control.
+        Dim Page As Control = Target
+        While Page IsNot Nothing AndAlso Not TypeOf Page Is TabPage
+            Page = Page.Parent
+        End While
+        If Page IsNot Nothing Then CType(Page.Parent, TabControl).SelectedTab = CType(Page, TabPage)
+        Application.DoEvents()
         Using New Answering(Answer, Dialog, Choose)
             If TypeOf Target Is LinkLabel Then
                 Invoke(Target, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(CType(Target, LinkLabel).Links(0)))
