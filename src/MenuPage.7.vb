@@ -23,6 +23,7 @@ Partial Public Class MenuPage
         Dim ReceiptASNotHashed As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtRptNFCpwd.Text & NfcId)) & strRandom))
 
         ReceiptNo = Me.txtRptReceiptNo.Text
+        My_DataSet = FileUploadRef.FC_AcknowledgementReport_Form52(ReceiptNo, txtRptNFCID.Text, ReceiptASNotHashed, strRandom, "Form52")
 
         If My_DataSet.Tables.Contains("Data") Then
             If My_DataSet.Tables(0).Rows.Count > 0 Then
@@ -56,21 +57,21 @@ Partial Public Class MenuPage
         FC_ComboQuarter.Enabled = False
     End Sub
 
-    Private Sub lnkFCUP_PrintReport_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkFCUP_PrintReport_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFCUP_PrintReport.LinkClicked
         txtRptReceiptNo.Text = lnkFCUP_PrintReport.Name
         txtRptNFCID.Text = txtFCUP_UserId.Text
         txtRptNFCpwd.Text = txtFCUP_Pwd.Text
         TabControl1.SelectTab(TabControl1.SelectedIndex + 1)
     End Sub
 
-    Private Sub FCRC_RBDigitisedNo_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub FCRC_RBDigitisedNo_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBDigitisedNo.CheckedChanged
         txtFCRC_ExpectedNoRec.Text = 0
         txtFCRC_ExpectedNoRec.Enabled = False
         FCRC_DatePicker.Enabled = False
         FCRC_DatePicker.Value = Date.Now
     End Sub
 
-    Private Sub FCRC_RBDigitisedYes_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub FCRC_RBDigitisedYes_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBDigitisedYes.CheckedChanged
         txtFCRC_ExpectedNoRec.Text = ""
         txtFCRC_ExpectedNoRec.Enabled = True
         FCRC_DatePicker.Enabled = True
@@ -197,6 +198,59 @@ Partial Public Class MenuPage
     End Sub
 
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
+        If Len(Trim(txtFCRC_FcUserId.Text)) = 0 Then
+            MsgBox("Please Enter FC User ID")
+            Exit Sub
+        End If
+        If Len(Trim(txtFCRC_FcPwd.Text)) = 0 Then
+            MsgBox("Please Enter FC Password")
+            Exit Sub
+        End If
+        If Len(Trim(txtFCRC_Tinno.Text)) = 0 Then
+            MsgBox("Please Enter TIN Number")
+            Exit Sub
+        End If
+        If FCRC_RBMonth.Checked And FC_ComboMonth.SelectedIndex = 0 Then
+            MsgBox("Please Select Month")
+            Exit Sub
+        End If
+        If FCRC_RBQuarter.Checked And FC_ComboQuarter.SelectedIndex = 0 Then
+            MsgBox("Please Select Quarter")
+            Exit Sub
+        End If
+        If Len(Trim(txtFCRC_challanamt.Text)) = 0 Then
+            MsgBox("Please Enter Challan Amount")
+            Exit Sub
+        End If
+        If Len(Trim(txtFCRC_Panno.Text)) = 0 Then
+            MsgBox("Please Enter PAN Number")
+            Exit Sub
+        End If
+        If Len(Trim(txtFCRC_ExpectedNoRec.Text)) = 0 Then
+            MsgBox("Please Enter Expected No. of Records")
+            Exit Sub
+        End If
 
+        Dim strRandom As String = RandomNumber(100000, 999999)
+        Dim FCPwd As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtFCRC_FcPwd.Text & txtFCRC_FcUserId.Text)) & strRandom))
+        Dim Period As String = IIf(FCRC_RBMonth.Checked, "M", IIf(FCRC_RBQuarter.Checked, "Q", "Y"))
+
+        lblFCRC_receiptNo.Text = FileUploadRef.FC_GetReceiptNumber_Form52(Trim(txtFCRC_FcUserId.Text), FCPwd, strRandom, "LOADFORM52XMLFILE", ToolVersion, Trim(txtFCRC_Tinno.Text), Period, FC_ComboAssYear.Text, FC_ComboMonth.Text, FC_ComboQuarter.Text, "", Trim(txtFCRC_challanamt.Text), Trim(txtFCRC_Panno.Text), FCRC_DatePicker.Value.ToString("dd/MM/yyyy"), "Form52", Trim(txtFCRC_ExpectedNoRec.Text), IIf(FCRC_RBDigitisedYes.Checked, "Y", "N"))
+        lblFCRC_receiptNo.Visible = True
+        lnkFCRC_PrintRC.Visible = IsNumeric(lblFCRC_receiptNo.Text)
+    End Sub
+
+    Private Sub lnkFCRC_PrintRC_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFCRC_PrintRC.LinkClicked
+        Dim Reports As Reports = New Reports
+        Dim strRandom As String = RandomNumber(100000, 999999)
+        Dim FCPwd As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtFCRC_FcPwd.Text & txtFCRC_FcUserId.Text)) & strRandom))
+        Dim My_DataSet As DataSet = FileUploadRef.FC_TemporaryReceiptReport_Form52(lblFCRC_receiptNo.Text, Trim(txtFCRC_FcUserId.Text), FCPwd, strRandom)
+
+        If My_DataSet.Tables.Contains("Data") Then
+            Reports.FC_PrintAckReceipt(My_DataSet, lblFCRC_receiptNo.Text, txtFCRC_FcUserId.Text)
+            MessageBox.Show("Report Has been saved on your Desktop.!!")
+        Else
+            MessageBox.Show("Records Not Found...!!!")
+        End If
     End Sub
 End Class

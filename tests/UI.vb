@@ -34,6 +34,18 @@ Public Module UI
         Return Menu
     End Function
 
+    ''' <summary>A menu whose XML folder holds the main form and two annexures, made on the Validate tab, with Next pressed.</summary>
+    Public Function MenuReadyToUpload(ByVal UserType As String) As ReturnForm52.MenuPage
+        Dim Menu = MenuWithWorkbook(UserType)
+        For Each Link In {"LinkMainForm", "lnkAnnexure2", "lnkAnnexureE"}
+            Click(Menu, Link)
+        Next
+        Click(Menu, "Button1")
+        Menu.txtPwd.Text = "dealer123"
+        Menu.txtPan.Text = "ABCDE1234F"
+        Return Menu
+    End Function
+
     Public Function Find(Of T As Control)(ByVal Owner As Control, ByVal Name As String) As T
         Return CType(Owner.Controls.Find(Name, True)(0), T)
     End Function

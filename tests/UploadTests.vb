@@ -7,18 +7,6 @@ Public Class UploadTests
     Const Tin As String = "10012345678"
     Const Certificate As String = "ReturnForm52 Test Dealer"
 
-    ''' <summary>A menu whose XML folder holds the main form and two annexures, made on the Validate tab, with Next pressed.</summary>
-    Private Function MenuReadyToUpload(ByVal UserType As String) As MenuPage
-        Dim Menu = MenuWithWorkbook(UserType)
-        For Each Link In {"LinkMainForm", "lnkAnnexure2", "lnkAnnexureE"}
-            Click(Menu, Link)
-        Next
-        Click(Menu, "Button1")
-        Menu.txtPwd.Text = "dealer123"
-        Menu.txtPan.Text = "ABCDE1234F"
-        Return Menu
-    End Function
-
     Private Function Upload(ByVal Menu As MenuPage, Optional ByVal Answer As DialogResult = DialogResult.No) As String
         Messages.Clear()
         Click(Menu, "btnUpload", Answer)

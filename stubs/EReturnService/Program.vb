@@ -104,6 +104,9 @@ Module Program
             Case "IsExistingReturnForm52" : Result = ExistingReturn(Arg("tinNumber"), Arg("Assessment_year"))
             Case "New_UploadEReturnFile_Form52" : Result = NewReturn(P("fileContents"), Arg("Key"), Arg("dealPassword"), Arg("PAN"), Arg("fldName"), Arg("IsDigitallySign") = "true", Arg("ThumbPrint"))
             Case "New_UploadRemXmlFile_Form52" : Result = UploadSheet(P("fileContents"), Arg("Receipt"), Arg("FieldStore"), Arg("PWD"), Arg("key"), Arg("Isvalidated") = "true")
+            Case "FC_GetReceiptNumber_Form52" : Result = TemporaryReceipt(Arg("FCUserID"), Arg("FCPwd"), Arg("Key"), New Dictionary(Of String, String) From {{"TIN", Arg("tinNumber")}, {"Assessment Year", Arg("du_year")}, {"Period", Arg("taxPeriod")}, {"Month", Arg("du_month")}, {"Quarter", Arg("du_quarter")}, {"No. of Challans", Arg("NoOfchallan")}, {"Challan Amount", Arg("ChallanAmt")}, {"PAN", Arg("PanNo")}, {"Expected Date of Uploading", Arg("ExpectedDateOfUploading")}, {"Expected Records", Arg("ExpectedRecords")}, {"Digitised by FC", Arg("IsDigitisedByFC")}, {"FC User ID", Arg("FCUserID")}})
+            Case "FC_TemporaryReceiptReport_Form52" : Result = TemporaryReceiptReport(Arg("ReceiptNo"), Arg("FCUserId"), Arg("FcPwd"), Arg("key"))
+            Case "FC_AcknowledgementReport_Form52" : Result = AcknowledgementReport(Arg("Receipt_no"), Arg("FCUserId"), Arg("FcPwd"), Arg("key"))
             Case "RegDigitalSign" : Result = RegisterCertificate(Arg("tin_no"), Arg("EncryptedPass"), Arg("key"), Arg("CertName"), Arg("ThumbPrint"), Arg("SerialNumber"), Arg("ValidFromDate"), Arg("ValidToDate"))
             Case Else : Throw New InvalidOperationException("Unknown operation " & Operation.LocalName)
         End Select
@@ -155,6 +158,12 @@ Module Program
     Private Function DealerChecks(ByVal Tin As String, ByVal Hashed As String, ByVal Key As String) As Boolean
         Dim Dealers = Account("D")
         Return Dealers.ContainsKey(Tin) AndAlso Hashed = Hash(Dealers(Tin), Tin, Key)
+    End Function
+
+    ''' <summary>An FC user's report hash, as btnRptAck makes it: of password &amp; user ID.</summary>
+    Private Function FCChecks(ByVal User As String, ByVal Hashed As String, ByVal Key As String) As Boolean
+        Dim FC = Account("F")
+        Return FC.ContainsKey(User) AndAlso Hashed = Hash(FC(User), User, Key)
     End Function
 
     ''' <summary>The TIN and year of a sheet's XML: the first two fields of its first Record.</summary>
@@ -221,6 +230,47 @@ Module Program
         Doc.AppendChild(Doc.ImportNode(FileContents.ChildNodes.OfType(Of XmlElement)().First(), True))
         Doc.Save(Path.Combine(ReceiptFolder(Number), Path.GetFileName(Sheet) & ".xml"))
     End Sub
+
+    ''' <summary>Issues an FC's temporary receipt for a TIN and period, or gives the one already kept for it.</summary>
+    Private Function TemporaryReceipt(ByVal User As String, ByVal Hashed As String, ByVal Key As String, ByVal Details As Dictionary(Of String, String)) As String
+        If Not FCChecks(User, Hashed, Key) Then Return "Invalid FC User ID or Password."
+        If Details("TIN") = "" OrElse Details("Assessment Year") = "" Then Return "TIN and Assessment Year are required."
+        Dim Kept = Receipts().FirstOrDefault(Function(r) r.ContainsKey("Period") AndAlso {"TIN", "Assessment Year", "Period", "Month", "Quarter"}.All(Function(k) r(k) = Details(k)))
+        Return If(Kept IsNot Nothing, Kept("Receipt No"), IssueReceipt(Details))
+    End Function
+
+    Private Function Report(ByVal Rows As IEnumerable(Of Dictionary(Of String, String))) As DataSet
+        Dim Answer As New DataSet
+        Dim Data As DataTable = Answer.Tables.Add("Data")
+        For Each Row In Rows
+            For Each Name In Row.Keys.Where(Function(k) Not Data.Columns.Contains(k))
+                Data.Columns.Add(Name)
+            Next
+            Dim Added As DataRow = Data.NewRow()
+            For Each kv In Row
+                Added(kv.Key) = kv.Value
+            Next
+            Data.Rows.Add(Added)
+        Next
+        Return Answer
+    End Function
+
+    ''' <summary>The details of a temporary receipt; without a "Data" table for a wrong FC user or receipt.</summary>
+    Private Function TemporaryReceiptReport(ByVal Number As String, ByVal User As String, ByVal Hashed As String, ByVal Key As String) As DataSet
+        Dim Details = Receipt(Number)
+        If Not FCChecks(User, Hashed, Key) OrElse Details Is Nothing OrElse Not Details.ContainsKey("Period") Then Return New DataSet
+        ' The receipt number and the FC user head the printed receipt already.
+        Return Report({Details.Where(Function(kv) kv.Key <> "Receipt No" AndAlso kv.Key <> "FC User ID").ToDictionary(Function(kv) kv.Key, Function(kv) kv.Value)})
+    End Function
+
+    ''' <summary>What was uploaded on a receipt, a row a sheet; without a "Data" table for a wrong FC user or receipt.</summary>
+    Private Function AcknowledgementReport(ByVal Number As String, ByVal User As String, ByVal Hashed As String, ByVal Key As String) As DataSet
+        Dim Details = Receipt(Number)
+        If Not FCChecks(User, Hashed, Key) OrElse Details Is Nothing Then Return New DataSet
+        Return Report(Directory.GetFiles(ReceiptFolder(Number), "*.xml").OrderBy(Function(f) f).Select(Function(f) New Dictionary(Of String, String) From {
+            {"TIN", Details("TIN")}, {"Assessment Year", Details("Assessment Year")}, {"Sheet", Path.GetFileNameWithoutExtension(f)},
+            {"Records", CStr(XDocument.Load(f).Descendants("Record").Count())}, {"Uploaded On", File.GetLastWriteTime(f).ToString("dd/MM/yyyy HH:mm")}}))
+    End Function
 
     Private Function Certificates() As IEnumerable(Of String())
         Dim Registered As String = Path.Combine(Store, "certificates.txt")
