@@ -14,13 +14,6 @@ Namespace Global.System.Data.OleDb
         Public Property ConnectionString As String = String.Empty
         Friend IsOpen As Boolean
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal ConnectionString As String)
-            Me.ConnectionString = ConnectionString
-        End Sub
-
         Friend ReadOnly Property DataSource As String
             Get
                 Return Regex.Match(ConnectionString, "Data Source=([^;]*)", RegexOptions.IgnoreCase).Groups(1).Value.Trim()
