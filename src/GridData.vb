@@ -718,7 +718,6 @@ Public Class GridData
                     lstDtFieldname.Add("Name_contractee")
                     lstDtFieldname.Add("Address_contractee")
                     lstDtFieldname.Add("Amount")
-                    lstDtFieldname.Add("Orderno")
                     lstDtFieldname.Add("Printedno")
 
                     RowErrAnnx8c.Clear()

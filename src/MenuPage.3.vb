@@ -100,6 +100,7 @@ Partial Public Class MenuPage
                 Linkmain.Text = "Success"
                 Linkmain.ForeColor = Color.Green
                 PB21.Visible = True
+                PB21.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB21.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -210,6 +211,7 @@ Partial Public Class MenuPage
                 LinkAnnx1.Text = "Success"
                 LinkAnnx1.ForeColor = Color.Green
                 PB2.Visible = True
+                PB2.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB2.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -304,6 +306,7 @@ Partial Public Class MenuPage
                 LinkAnnx2.Text = "Success"
                 LinkAnnx2.ForeColor = Color.Green
                 PB4.Visible = True
+                PB4.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB4.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -398,6 +401,7 @@ Partial Public Class MenuPage
                 LinkAnnx3.Text = "Success"
                 LinkAnnx3.ForeColor = Color.Green
                 PB5.Visible = True
+                PB5.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB5.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -496,6 +500,7 @@ Partial Public Class MenuPage
                 LinkAnnx4.Text = "Success"
                 LinkAnnx4.ForeColor = Color.Green
                 PB6.Visible = True
+                PB6.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB6.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -594,6 +599,7 @@ Partial Public Class MenuPage
                 LinkAnnx5.Text = "Success"
                 LinkAnnx5.ForeColor = Color.Green
                 PB7.Visible = True
+                PB7.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB7.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -688,6 +694,7 @@ Partial Public Class MenuPage
                 LinkAnnx5a.Text = "Success"
                 LinkAnnx5a.ForeColor = Color.Green
                 PB8.Visible = True
+                PB8.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB8.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -778,6 +785,7 @@ Partial Public Class MenuPage
                 LinkAnnx6.Text = "Success"
                 LinkAnnx6.ForeColor = Color.Green
                 PB9.Visible = True
+                PB9.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB9.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -868,6 +876,7 @@ Partial Public Class MenuPage
                 LinkAnnx7.Text = "Success"
                 LinkAnnx7.ForeColor = Color.Green
                 PB10.Visible = True
+                PB10.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB10.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -974,6 +983,7 @@ Partial Public Class MenuPage
                 LinkAnnx8a.Text = "Success"
                 LinkAnnx8a.ForeColor = Color.Green
                 PB11.Visible = True
+                PB11.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB11.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1072,6 +1082,7 @@ Partial Public Class MenuPage
                 LinkAnnx8b.Text = "Success"
                 LinkAnnx8b.ForeColor = Color.Green
                 PB12.Visible = True
+                PB12.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB12.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1143,7 +1154,6 @@ Partial Public Class MenuPage
             fldtag.Add("Name_contractee")
             fldtag.Add("Address_contractee")
             fldtag.Add("Amount")
-            fldtag.Add("Orderno")
             fldtag.Add("Printedno")
 
             If dt.Rows.Count = 0 Then
@@ -1167,6 +1177,7 @@ Partial Public Class MenuPage
                 LinkAnnx8c.Text = "Success"
                 LinkAnnx8c.ForeColor = Color.Green
                 PB13.Visible = True
+                PB13.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB13.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1257,6 +1268,7 @@ Partial Public Class MenuPage
                 LinkAnnx8d.Text = "Success"
                 LinkAnnx8d.ForeColor = Color.Green
                 PB14.Visible = True
+                PB14.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB14.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1359,6 +1371,7 @@ Partial Public Class MenuPage
                 LinkAnnxA.Text = "Success"
                 LinkAnnxA.ForeColor = Color.Green
                 PB15.Visible = True
+                PB15.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB15.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1461,6 +1474,7 @@ Partial Public Class MenuPage
                 LinkAnnxB.Text = "Success"
                 LinkAnnxB.ForeColor = Color.Green
                 PB16.Visible = True
+                PB16.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB16.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1571,6 +1585,7 @@ Partial Public Class MenuPage
                 LinkAnnxC.Text = "Success"
                 LinkAnnxC.ForeColor = Color.Green
                 PB17.Visible = True
+                PB17.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB17.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1681,6 +1696,7 @@ Partial Public Class MenuPage
                 LinkAnnxD.Text = "Success"
                 LinkAnnxD.ForeColor = Color.Green
                 PB18.Visible = True
+                PB18.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB18.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1811,8 +1827,8 @@ ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnnexu
                 LinkAnnxE.Enabled = True
                 LinkAnnxE.Text = "Remove Errors"
                 PB19.Visible = True
-                ' The red state is shown with the PictureBox's ErrorImage. The success branch only
-                ' makes the box visible and keeps whatever Image it already had.
+                ' The red state is shown with the PictureBox's ErrorImage. The success branch puts
+                ' back the designer's Image.
                 PB19.Image = PB19.ErrorImage
             Else
                 lblerr.Text = "XML Files created at " + Path.GetDirectoryName(OpenFileDialog1.FileName).ToString + "\XML"
@@ -1824,6 +1840,7 @@ ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnnexu
                 LinkAnnxE.Text = "Success"
                 LinkAnnxE.ForeColor = Color.Green
                 PB19.Visible = True
+                PB19.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB19.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -1933,6 +1950,7 @@ ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnnexu
                 LinkCommAgent.Text = "Success"
                 LinkCommAgent.ForeColor = Color.Green
                 PB20.Visible = True
+                PB20.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB20.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception
@@ -2024,6 +2042,7 @@ ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAnnexu
                 Linkbranchdetail.Text = "Success"
                 Linkbranchdetail.ForeColor = Color.Green
                 PB22.Visible = True
+                PB22.Image = CType(New System.ComponentModel.ComponentResourceManager(GetType(MenuPage)).GetObject("PB22.Image"), System.Drawing.Image)
             End If
 
         Catch ex As Exception

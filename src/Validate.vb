@@ -408,7 +408,7 @@ Module Validate
                     ' A column with an empty ColumnName is still validated but is left out of the
                     ' XML record.
                     If Not ColumnName(ColNumber) = String.Empty Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(ColNumber) & ">" & RowValue & "</" & ColumnXmlTag(ColNumber) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(ColNumber) & ">" & System.Security.SecurityElement.Escape(RowValue) & "</" & ColumnXmlTag(ColNumber) & ">")
                     End If
 
 
@@ -612,21 +612,22 @@ Module Validate
                     ErrorMessage = ErrorMessage & FuncCharChk(Trim(RowValue), ColumnLength(RowNumber), ColumnName(RowNumber))
                 End If
                 If ColumnType(RowNumber) = "Number" Then
-                    ErrorMessage = ErrorMessage & FuncNumericChkWithMaxLen(RowValue, ColumnLength(RowNumber - 1), ColumnName(RowNumber))
+                    ErrorMessage = ErrorMessage & FuncNumericChkWithMaxLen(RowValue, ColumnLength(RowNumber), ColumnName(RowNumber))
                 End If
                 ' A Date row must hold day, month and year separated by slashes. Single-digit day
                 ' and month are padded, as in CheckValues.
                 If ColumnType(RowNumber) = "Date" Then
                     DateSplitValue = Split(RowValue, "/")
+                    If DateSplitValue.Length = 3 Then
+                        If Len(DateSplitValue(0)) = 1 Then
+                            DateSplitValue(0) = "0" & DateSplitValue(0)
+                        End If
+                        If Len(DateSplitValue(1)) = 1 Then
+                            DateSplitValue(1) = "0" & DateSplitValue(1)
+                        End If
 
-                    If Len(DateSplitValue(0)) = 1 Then
-                        DateSplitValue(0) = "0" & DateSplitValue(0)
+                        RowValue = DateSplitValue(0) & "/" & DateSplitValue(1) & "/" & DateSplitValue(2)
                     End If
-                    If Len(DateSplitValue(1)) = 1 Then
-                        DateSplitValue(1) = "0" & DateSplitValue(1)
-                    End If
-
-                    RowValue = DateSplitValue(0) & "/" & DateSplitValue(1) & "/" & DateSplitValue(2)
 
 
                     ErrorMessage = ErrorMessage & FuncDate(RowValue, ColumnLength(RowNumber), ColumnName(RowNumber))
@@ -634,7 +635,7 @@ Module Validate
 
                 ' Rows with ColumnLength 0 are checked by type but not written to the XML.
                 If Not CInt(ColumnLength(RowNumber)) = 0 Then
-                    XMLFile.WriteLine("<" & ColumnXmlTag(RowNumber) & ">" & RowValue & "</" & ColumnXmlTag(RowNumber) & ">")
+                    XMLFile.WriteLine("<" & ColumnXmlTag(RowNumber) & ">" & System.Security.SecurityElement.Escape(RowValue) & "</" & ColumnXmlTag(RowNumber) & ">")
                 End If
 
                 If Not String.IsNullOrEmpty(ErrorMessage) Then
@@ -721,9 +722,8 @@ Module Validate
                 Dim TempRecord As Integer = 0
                 ErrorMessage = String.Empty
 
-                ' Capacity is the ArrayList's allocated size, which can be larger than Count. Rows
-                ' from Capacity - 3 onward are neither validated nor written to the XML.
-                If RowNumber < ColumnLength.Capacity - 3 Then
+                ' Rows beyond the column lists are neither validated nor written to the XML.
+                If RowNumber < ColumnLength.Count Then
                     RowValue = Trim(IIf(IsDBNull(DTab.Rows(RowNumber).Item(1)), "", DTab.Rows(RowNumber).Item(1)))
 
                     If (ColumnType(RowNumber) = "TIN" Or ColumnType(RowNumber) = "STin") Then
@@ -744,11 +744,11 @@ Module Validate
                         ErrorMessage = ErrorMessage & FuncCharChk(Trim(RowValue), ColumnLength(RowNumber), ColumnName(RowNumber))
                     End If
                     If ColumnType(RowNumber) = "Number" Then
-                        ErrorMessage = ErrorMessage & FuncNumericChkWithMaxLen(RowValue, ColumnLength(RowNumber - 1), ColumnName(RowNumber))
+                        ErrorMessage = ErrorMessage & FuncNumericChkWithMaxLen(RowValue, ColumnLength(RowNumber), ColumnName(RowNumber))
                     End If
 
                     If Not CInt(ColumnLength(RowNumber)) = 0 Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(RowNumber) & ">" & RowValue & "</" & ColumnXmlTag(RowNumber) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(RowNumber) & ">" & System.Security.SecurityElement.Escape(RowValue) & "</" & ColumnXmlTag(RowNumber) & ">")
                     End If
 
                     If Not String.IsNullOrEmpty(ErrorMessage) Then
@@ -796,7 +796,7 @@ Module Validate
 
     ''' <summary>
     ''' The same grid pass as CheckValues, except that NegNumber and NumberWithFixLen columns are
-    ''' not type-checked and every Date cell must hold at least two slashes.
+    ''' not type-checked.
     ''' </summary>
     Public Function CheckGridValues(ByVal DTab As DataTable, ByVal ColumnType As ArrayList, ByVal ColumnLength As ArrayList, _
                           ByVal ColumnName As ArrayList, ByVal ColumnXmlTag As ArrayList, ByVal XMLRootTag As String, _
@@ -950,15 +950,15 @@ Module Validate
                     ErrorMessage = String.Empty
 
                     If RowNumber = 0 Then
-                        ' TinGlobal is read at column 0 and padded only when column 1 is reached.
+                        ' TinGlobal is read and padded at column 0, before that column is checked.
                         Select Case ColNumber
                             Case 0
                                 TinGlobal = Trim(IIf(IsDBNull(DTab.Rows(RowNumber).Item(ColNumber)), "", DTab.Rows(RowNumber).Item(ColNumber)))
-                            Case 1
-                                YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(RowNumber).Item(ColNumber)), "", DTab.Rows(RowNumber).Item(ColNumber)))
                                 If Mid(TinGlobal, 1, 1) <> "0" And Len(TinGlobal) = 10 Then
                                     TinGlobal = "0" & TinGlobal
                                 End If
+                            Case 1
+                                YearGlobal = Trim(IIf(IsDBNull(DTab.Rows(RowNumber).Item(ColNumber)), "", DTab.Rows(RowNumber).Item(ColNumber)))
                         End Select
                     End If
 
@@ -976,13 +976,15 @@ Module Validate
                     End If
                     If ColumnType(ColNumber) = "Date" Then
                         Dim strAry() As String = Split(RowValue, "/")
-                        If Len(strAry(0)) = 1 Then
-                            strAry(0) = "0" & strAry(0)
+                        If strAry.Length = 3 Then
+                            If Len(strAry(0)) = 1 Then
+                                strAry(0) = "0" & strAry(0)
+                            End If
+                            If Len(strAry(1)) = 1 Then
+                                strAry(1) = "0" & strAry(1)
+                            End If
+                            RowValue = strAry(0) & "/" & strAry(1) & "/" & strAry(2)
                         End If
-                        If Len(strAry(1)) = 1 Then
-                            strAry(1) = "0" & strAry(1)
-                        End If
-                        RowValue = strAry(0) & "/" & strAry(1) & "/" & strAry(2)
 
                         ErrorMessage = ErrorMessage & FuncDate(RowValue, ColumnLength(ColNumber), ColumnName(ColNumber))
                     End If
@@ -1001,9 +1003,6 @@ Module Validate
                     If ColumnType(ColNumber) = "VatOrNonVat" Then
                         ErrorMessage = ErrorMessage & FuncVatOrNonVat(RowValue, ColumnLength(ColNumber), ColumnName(ColNumber))
                     End If
-                    If ColumnType(ColNumber) = "CommCode" Then
-                        ErrorMessage = ErrorMessage & FuncCommCode(RowValue, ColumnLength(ColNumber), ColumnName(ColNumber))
-                    End If
                     If ColumnType(ColNumber) = "Type" Then
                         ErrorMessage = ErrorMessage & FuncType(RowValue, ColumnLength(ColNumber), ColumnName(ColNumber))
                     End If
@@ -1015,7 +1014,7 @@ Module Validate
                     End If
 
                     If Not ColumnName(ColNumber) = String.Empty Then
-                        XMLFile.WriteLine("<" & ColumnXmlTag(ColNumber) & ">" & RowValue & "</" & ColumnXmlTag(ColNumber) & ">")
+                        XMLFile.WriteLine("<" & ColumnXmlTag(ColNumber) & ">" & System.Security.SecurityElement.Escape(RowValue) & "</" & ColumnXmlTag(ColNumber) & ">")
                     End If
 
 
@@ -1321,8 +1320,7 @@ Module Validate
             End If
 
             ' VB's IsNumeric accepts a thousands separator such as "1,000", so the comma in this
-            ' list is what rejects it. Cell values are written into the XML without escaping, and
-            ' rejecting "&" keeps such values from breaking the markup.
+            ' list is what rejects it.
             If (InStr(Fieldvalue, "&") <> 0) Or (InStr(Fieldvalue, "*") <> 0) Or _
              (InStr(Fieldvalue, "#") <> 0) Or (InStr(Fieldvalue, ";") <> 0) Or (InStr(Fieldvalue, "'") <> 0) Or (InStr(Fieldvalue, ",") <> 0) Then
                 FuncError = FuncError & FieldName & " should not contain special characters. " & vbCrLf
@@ -1608,10 +1606,10 @@ Module Validate
 #End Region
 
     ''' <summary>
-    ''' Writes into whichever XMLFile is open. The value is trimmed but not escaped.
+    ''' Writes into whichever XMLFile is open. The value is trimmed and escaped.
     ''' </summary>
     Public Sub GenerateXML(ByVal RSData As String, ByVal TagXML As String)
-        XMLFile.WriteLine("<" & TagXML & ">" & Trim(RSData) & "</" & TagXML & ">")
+        XMLFile.WriteLine("<" & TagXML & ">" & System.Security.SecurityElement.Escape(Trim(RSData)) & "</" & TagXML & ">")
     End Sub
 
     ''' <summary>
@@ -1718,11 +1716,14 @@ Module Validate
         If Sheet = "Branch_Detail" Then
             Sql = "SELECT top 1 * FROM [Branch_Detail$]"
         End If
-        oconn.Open()
-        ocmd = New OleDb.OleDbCommand(Sql, oconn)
-        oda.SelectCommand = ocmd
-        oda.Fill(dtst, "Data")
-        oconn.Close()
+        Try
+            oconn.Open()
+            ocmd = New OleDb.OleDbCommand(Sql, oconn)
+            oda.SelectCommand = ocmd
+            oda.Fill(dtst, "Data")
+        Finally
+            oconn.Close()
+        End Try
 
         ' DBNull is turned into "", so an empty marker cell gives False instead of failing the
         ' comparison.

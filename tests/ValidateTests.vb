@@ -33,6 +33,7 @@ Public Class ValidateTests
                 End Using
             Next
             Assert.Equal(Color.Green, Menu.lblerr.ForeColor)
+            Assert.Contains("<Printedno>", File.ReadAllText(Path.Combine(Validate.DIRName, "XML", "Form52Annexure8c.xml")))
         End Using
     End Sub
 
@@ -85,6 +86,66 @@ Public Class ValidateTests
             Assert.Equal(1, Menu.TabControl1.SelectedIndex)
             Assert.Equal(Path.Combine(Validate.DIRName, "XML"), Menu.txtXml.Text.Replace("\", "/"))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs one of Validate's sheet checks, as the menu does, on Rows in a new folder with its
+    ''' Form52Errors, XML and ZIP; each rule is "type:length:name". Returns the check's result.
+    ''' </summary>
+    Private Function RunCheck(ByVal Check As String, ByVal Root As String, ByVal Rules As String(), ByVal ParamArray Rows As Object()()) As Boolean
+        Folder = Path.GetDirectoryName(Workbook())
+        For Each Name In {"Form52Errors", "XML", "ZIP"}
+            Directory.CreateDirectory(Path.Combine(Folder, Name))
+        Next
+        Dim Table As New DataTable
+        For Each Cell In Rows(0)
+            Table.Columns.Add()
+        Next
+        For Each Row In Rows
+            Table.Rows.Add(Row)
+        Next
+        Dim Types As New ArrayList, Lengths As New ArrayList, Names As New ArrayList, Tags As New ArrayList
+        For Each Rule In Rules.Select(Function(r) r.Split(":"c))
+            Types.Add(Rule(0))
+            Lengths.Add(Rule(1))
+            Names.Add(Rule(2))
+            Tags.Add(Rule(2).Replace(" ", ""))
+        Next
+        Validate.fso1 = New Scripting.FileSystemObject
+        Return CBool(GetType(Validate).GetMethod(Check).Invoke(Nothing, New Object() {Table, Types, Lengths, Names, Tags, Root, Folder}))
+    End Function
+
+    Private Folder As String
+
+    Private Function Output(ByVal Name As String) As String
+        Return File.ReadAllText(Path.Combine(Folder, Name))
+    End Function
+
+    <Fact>
+    Public Sub RowSheetsCheckEachRowByItsOwnRuleAndReportABlankDate()
+        Dim Rules = {"TIN:11:Dealer TIN", "AYear:9:Assessment Year", "Number:4:Amount", "Date:10:Taxperiod"}
+        Assert.False(RunCheck("ChkMainForm", "Main_Form", Rules, {"", "10012345678"}, {"", "2009-2010"}, {"", "12345"}, {"", ""}))
+        Assert.Contains("Length of Amount Must be maximum 4", Output("Form52Errors/Form52Main_Form.txt"))
+        Assert.Contains("Taxperiod cannot be Blank", Output("Form52Errors/Form52Main_Form.txt"))
+
+        Assert.False(RunCheck("ChkAnnx8d", "Annexure_8d", Rules.Take(3).ToArray(), {"", "10012345678"}, {"", "2009-2010"}, {"", "12345"}))
+        Assert.Contains("Length of Amount Must be maximum 4", Output("Form52Errors/Form52Annexure_8d.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub GridChecksPadTheDealerTinFirstAndReportABlankDate()
+        Dim Rules = {"TIN:11:Dealer TIN", "AYear:9:Assessment Year", "Date:10:Work Date"}
+        Assert.True(RunCheck("CheckGridValues", "Annexure_8c", Rules, {"1001234567", "2009-2010", "5/3/2010"}))
+        Assert.False(RunCheck("CheckGridValues", "Annexure_8c", Rules, {"10012345678", "2009-2010", ""}))
+        Assert.Contains("Work Date cannot be Blank", Output("Form52Errors/Form52Annexure_8c.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub TextWithAngleBracketsReadsBackFromTheXml()
+        Assert.True(RunCheck("CheckValues", "Annexure_a", {"TIN:11:Dealer TIN", "AYear:9:Assessment Year", "Char:20:Remarks"}, {"10012345678", "2009-2010", "a < b > c"}))
+        Dim Xml As New DataSet
+        Xml.ReadXml(Path.Combine(Folder, "XML", "Form52AnnexureA.xml"))
+        Assert.Equal("a < b > c", Xml.Tables("Record").Rows(0)("Remarks"))
     End Sub
 
 End Class
