@@ -1606,10 +1606,10 @@ Module Validate
 #End Region
 
     ''' <summary>
-    ''' Writes into whichever XMLFile is open. The value is trimmed and escaped.
+    ''' Writes into whichever XMLFile is open. The value is trimmed but not escaped.
     ''' </summary>
     Public Sub GenerateXML(ByVal RSData As String, ByVal TagXML As String)
-        XMLFile.WriteLine("<" & TagXML & ">" & System.Security.SecurityElement.Escape(Trim(RSData)) & "</" & TagXML & ">")
+        XMLFile.WriteLine("<" & TagXML & ">" & Trim(RSData) & "</" & TagXML & ">")
     End Sub
 
     ''' <summary>
