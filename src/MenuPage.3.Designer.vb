@@ -1,4 +1,0 @@
-Partial Class MenuPage
-    Inherits System.Windows.Forms.Form
-
-End Class
