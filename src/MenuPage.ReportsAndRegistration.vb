@@ -4,7 +4,7 @@ Partial Public Class MenuPage
     Inherits System.Windows.Forms.Form
 
     Private Sub btnRptAck_Click(sender As System.Object, e As System.EventArgs) Handles btnRptAck.Click
-        Dim ReceiptNo As Object
+        Dim ReceiptNo As String
         Dim Reports As Reports = New Reports
         Dim My_DataSet As DataSet = New DataSet
 
@@ -20,10 +20,10 @@ Partial Public Class MenuPage
 
         Dim strRandom As String = RandomNumber(100000, 999999)
         Dim NfcId As String = txtRptNFCID.Text
-        Dim ReceiptASNotHashed As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtRptNFCpwd.Text & NfcId)) & strRandom))
+        Dim FCPwd As String = UCase(GetMD5Hash(LCase(GetMD5Hash(txtRptNFCpwd.Text & NfcId)) & strRandom))
 
         ReceiptNo = Me.txtRptReceiptNo.Text
-        My_DataSet = FileUploadRef.FC_AcknowledgementReport_Form52(ReceiptNo, txtRptNFCID.Text, ReceiptASNotHashed, strRandom, "Form52")
+        My_DataSet = FileUploadRef.FC_AcknowledgementReport_Form52(ReceiptNo, txtRptNFCID.Text, FCPwd, strRandom, "Form52")
 
         If My_DataSet.Tables.Contains("Data") Then
             If My_DataSet.Tables(0).Rows.Count > 0 Then
@@ -38,19 +38,19 @@ Partial Public Class MenuPage
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBMonth.CheckedChanged
+    Private Sub FCRC_RBMonth_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBMonth.CheckedChanged
         FC_ComboMonth.SelectedIndex = 0
         FC_ComboMonth.Enabled = True
         FC_ComboQuarter.Enabled = False
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBQuarter.CheckedChanged
+    Private Sub FCRC_RBQuarter_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBQuarter.CheckedChanged
         FC_ComboQuarter.SelectedIndex = 0
         FC_ComboMonth.Enabled = False
         FC_ComboQuarter.Enabled = True
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBYear.CheckedChanged
+    Private Sub FCRC_RBYear_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles FCRC_RBYear.CheckedChanged
         FC_ComboMonth.SelectedIndex = 0
         FC_ComboQuarter.SelectedIndex = 0
         FC_ComboMonth.Enabled = False
@@ -82,11 +82,11 @@ Partial Public Class MenuPage
         Dim ValidFromDate As Date
         Dim ValidToDate As Date
         Dim myThumbprint As String
-        Dim myDNAM As String
+        Dim myIssuerName As String
         Dim MySerial As String
         Dim PubKeyAlgorithm As String
-        Dim validfrom As Object
-        Dim validto As Object
+        Dim validfrom As String
+        Dim validto As String
 
         If Me.ComboBox4.SelectedIndex = 0 Then
             MsgBox("Please Select Digital Certificate")
@@ -94,21 +94,14 @@ Partial Public Class MenuPage
         End If
 
         Dim strRandom As String = RandomNumber(100000, 999999)
-        Dim HASH2SHA As String = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtDCPwd.Text + Me.txt_tindr.Text)) & strRandom))
+        Dim HashCode As String = UCase(GetMD5Hash(LCase(GetMD5Hash(Me.txtDCPwd.Text + Me.txt_tindr.Text)) & strRandom))
 
         If Not Me.ComboBox4.SelectedIndex = 0 Then
-            Dim DigitalCertificateList As Object = New List(Of ListItem)
-            Dim signedCertificate As New CAPICOM.Certificate()
             Dim certStore As New CAPICOM.Store()
-            Dim certList As Object
-            certList = New List(Of ListItem)
-
-            DigitalCertificateList.Add(New ListItem(0, "Select"))
 
             certStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
             For Each Cert As CAPICOM.Certificate In certStore.Certificates
-                signedCertificate = Cert
                 subjectName = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                 If Trim(Me.ComboBox4.SelectedItem.text) = Trim(subjectName) And _
                    Trim(Me.ComboBox4.SelectedItem.value) = Cert.SerialNumber & "," & Cert.Thumbprint.ToString Then
@@ -122,9 +115,9 @@ Partial Public Class MenuPage
                     label49.Text = Cert.Thumbprint.ToString
                     ValidFromDate = CDate(Cert.ValidFromDate.ToString)
                     ValidToDate = CDate(Cert.ValidToDate.ToString)
-                    MyThumbprint = Cert.Thumbprint.ToString
+                    myThumbprint = Cert.Thumbprint.ToString
                     MySerial = Cert.SerialNumber
-                    myDNAM = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
+                    myIssuerName = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
                     PubKeyAlgorithm = Cert.PublicKey().Algorithm.FriendlyName
                 End If
             Next
@@ -136,28 +129,19 @@ Partial Public Class MenuPage
             Exit Sub
         End If
 
-        validfrom = String.Empty
-        validto = String.Empty
-
         validfrom = ValidFromDate.Month & "/" & ValidFromDate.Day & "/" & ValidFromDate.Year
         validto = ValidToDate.Month & "/" & ValidToDate.Day & "/" & ValidToDate.Year
 
-        MsgBox(FileUploadRef.RegDigitalSign(txt_tindr.Text, HASH2SHA, strRandom, label39.Text, MyThumbprint, myDNAM, MySerial, validfrom, validto, "", PubKeyAlgorithm))
+        MsgBox(FileUploadRef.RegDigitalSign(txt_tindr.Text, HashCode, strRandom, label39.Text, myThumbprint, myIssuerName, MySerial, validfrom, validto, "", PubKeyAlgorithm))
 
 
     End Sub
 
     Private Sub ComboBox4_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
 
-        If CInt(ComboBox4.SelectedIndex) <> 0 Then
+        If ComboBox4.SelectedIndex <> 0 Then
 
-            Dim DigitalCertificateList As Object = New List(Of ListItem)
-
-            Dim signedCertificate As New CAPICOM.Certificate()
             Dim certStore As New CAPICOM.Store()
-
-            Dim certList As Object
-            certList = New List(Of ListItem)
 
             label39.Text = String.Empty
             label42.Text = String.Empty
@@ -165,8 +149,6 @@ Partial Public Class MenuPage
             label48.Text = String.Empty
             label49.Text = String.Empty
             btn_registerdc.Enabled = False
-
-            DigitalCertificateList.Add(New ListItem(0, "Select"))
 
             certStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
@@ -176,7 +158,6 @@ Partial Public Class MenuPage
                 Dim thumbprint As String = String.Empty
                 Dim serial As String = String.Empty
 
-                signedCertificate = Cert
                 subjectName = Cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                 thumbprint = Cert.Thumbprint.ToString
                 serial = Cert.SerialNumber
