@@ -25,39 +25,23 @@ Partial Public Class MenuPage
         Dim IsDigital As Boolean
         Dim certSerialNumber As String
         Dim certThumbprint As String
-        Dim certValidFrom As Date
-        Dim certValidTill As Date
-        Dim certSignAlgorithm As String
-        Dim certIssuerDname As String
         Dim certSubjectDname As String = String.Empty
-        Dim certifcateItem As String = String.Empty
+        Dim certificateItem As String = String.Empty
         If CheckBox1.Checked = True Then
             IsDigital = True
             If CMBNew_DigiSign.SelectedIndex <> 0 Then
 
-                Dim ListItems As Object = New List(Of ListItem)
-                Dim oSigned As New CAPICOM.Certificate()
                 Dim iStore As New CAPICOM.Store()
-
-                Dim DigitalCertificateList As Object = New List(Of ListItem)
-
-                ListItems.Add(New ListItem(0, "Select"))
 
                 iStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
                 For Each cert As CAPICOM.Certificate In iStore.Certificates
 
-                    oSigned = cert
+                    certificateItem = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
 
-                    certifcateItem = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
-
-                    If Trim(CMBNew_DigiSign.SelectedItem.text) = Trim(certifcateItem) And Trim(CMBNew_DigiSign.SelectedItem.value) = cert.SerialNumber + "," + cert.Thumbprint.ToString() Then
-                        certValidFrom = cert.ValidFromDate.ToString()
-                        certValidTill = cert.ValidToDate.ToString()
+                    If Trim(CMBNew_DigiSign.SelectedItem.text) = Trim(certificateItem) And Trim(CMBNew_DigiSign.SelectedItem.value) = cert.SerialNumber + "," + cert.Thumbprint.ToString() Then
                         certThumbprint = cert.Thumbprint.ToString()
                         certSerialNumber = cert.SerialNumber
-                        certIssuerDname = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
-                        certSignAlgorithm = cert.PublicKey().Algorithm.FriendlyName
                         certSubjectDname = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                     End If
                 Next
@@ -93,10 +77,10 @@ Partial Public Class MenuPage
                 Dim root As XmlElement = Form52MainForm.DocumentElement
                 Dim elemList As XmlNodeList = root.GetElementsByTagName("Record")
 
-                Dim CallerPan As String = elemList(0).ChildNodes(0).InnerText.Trim()
-                Dim HashCode As String = UCase(Me.GetMD5Hash(LCase(Me.GetMD5Hash(txtPwd.Text + CallerPan)) & RandomSecurityNumber))
+                Dim DealerTin As String = elemList(0).ChildNodes(0).InnerText.Trim()
+                Dim HashCode As String = UCase(Me.GetMD5Hash(LCase(Me.GetMD5Hash(txtPwd.Text + DealerTin)) & RandomSecurityNumber))
 
-                If FileUploadRef.IsRegistered(CallerPan) = False Then
+                If FileUploadRef.IsRegistered(DealerTin) = False Then
                     lblRcptMsg.Text = "You are a New User.Please visit http://ereturn.example and register in e-Return Filing." & vbNewLine
                     Return
                 End If
@@ -136,49 +120,42 @@ Partial Public Class MenuPage
         For Each fiFile As FileInfo In arrFiObjects
 
             If UCase(fiFile.Name) = "FORM52ANNEXURE1.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure1", "Form LII Annexure 1", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE2.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure2", "Form LII Annexure 2", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE3.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure3", "Form LII Annexure 3", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE4.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure4", "Form LII Annexure 4", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE5.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5", "Form LII Annexure 5", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE5A.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5a", "Form LII Annexure 5a", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE6.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
@@ -186,28 +163,24 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fiFile.Name) = "FORM52ANNEXURE7.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure7", "Form LII Annexure 7", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE8A.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8a", "Form LII Annexure 8a", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE8B.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8b", "Form LII Annexure 8b", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURE8C.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
@@ -215,7 +188,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fiFile.Name) = "FORM52ANNEXURE8D.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
@@ -223,7 +195,6 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fiFile.Name) = "FORM52ANNEXUREA.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
@@ -232,28 +203,24 @@ Partial Public Class MenuPage
 
 
             If UCase(fiFile.Name) = "FORM52ANNEXUREB.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureB", "Form LII Annexure B", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXUREC.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureC", "Form LII Annexure C", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXURED.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureD", "Form LII Annexure D", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52ANNEXUREE.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
@@ -261,14 +228,12 @@ Partial Public Class MenuPage
             End If
 
             If UCase(fiFile.Name) = "FORM52COMMAGENT.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)
                 lblRcptMsg.Text = Me.lblRcptMsg.Text & UploadXMLFiles(doc, Trim(lblRcpt.Text), Trim(txtPwd.Text), "LOADFORM52XMLFILE", "Form52CommAgent", "Form LII Comm Agent", ToolVersion, IsDigital, certThumbprint, certSubjectDname, certSerialNumber)
             End If
             If UCase(fiFile.Name) = "FORM52BRANCHDETAIL.XML" Then
-                Dim strReturnXml As String = String.Empty
                 Dim doc As New XmlDocument
 
                 doc.Load(fiFile.FullName)

@@ -8,13 +8,9 @@ Partial Public Class MenuPage
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim CN As String = String.Empty
-        Dim HashingAlgorithm As String = String.Empty
-        Dim IsIssuerCertValid As Object = String.Empty
-        Dim ThumbPrint As Object = String.Empty
-        Dim SerialNo As Object = String.Empty
-        Dim PublicKeyAlgorithm As Object = String.Empty
-        Dim IsRegistered As Boolean = False
-        Dim TAN As String = String.Empty
+        Dim SubjectName As String = String.Empty
+        Dim ThumbPrint As String = String.Empty
+        Dim SerialNo As String = String.Empty
         Dim IsSigned As Boolean
         lblIsValid.Text = "False"
         If Len(Trim(txtXMLFold.Text)) = 0 Then
@@ -24,28 +20,15 @@ Partial Public Class MenuPage
         If CheckBox2.Checked = True Then
             IsSigned = True
             If CmbPendingDigiSign.SelectedIndex <> 0 Then
-                Dim PendingValidatedTo As System.DateTime
-                Dim PendingValidatedFrom As System.DateTime
                 Dim cert As CAPICOM.Certificate
-                Dim AllItems As Object
-                Dim Pends As Object
-                AllItems = New List(Of ListItem)()
-                Dim csCert As New CAPICOM.Certificate()
                 Dim csStore As New CAPICOM.Store()
-                Pends = New List(Of ListItem)()
-                AllItems.Add(New ListItem(0, "Select"))
                 csStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
                 For Each cert In csStore.Certificates
-                    csCert = cert
                     CN = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                     If Trim(CmbPendingDigiSign.SelectedItem.text) = Trim(CN) And Trim(CmbPendingDigiSign.SelectedItem.value) = cert.SerialNumber & "," & cert.Thumbprint.ToString() Then
-                        PendingValidatedFrom = CDate(cert.ValidFromDate().ToString())
-                        PendingValidatedTo = CDate(cert.ValidToDate().ToString())
                         ThumbPrint = cert.Thumbprint.ToString()
                         SerialNo = cert.SerialNumber()
-                        IsIssuerCertValid = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_ISSUER_DNS_NAME)
-                        PublicKeyAlgorithm = cert.PublicKey().Algorithm.FriendlyName()
-                        HashingAlgorithm = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+                        SubjectName = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
                     End If
                 Next
                 csStore.Close()
@@ -65,141 +48,116 @@ Partial Public Class MenuPage
         End If
 
         Dim di As New IO.DirectoryInfo(Trim(txtXMLFold.Text))
-        Dim aryFi As IO.FileInfo
-        Dim diar1() As IO.FileInfo = di.GetFiles("*.xml")
-        Dim RetStr1 As String
+        Dim fiFile As IO.FileInfo
+        Dim arrFiObjects() As IO.FileInfo = di.GetFiles("*.xml")
         Dim XMLDoc As Xml.XmlDocument
-        Dim Filename As String = String.Empty
-        Filename = txtURcpt.Text
 
         If Me.GroupBoxCSC.Visible = True Then
-            IsRegistered = True
             lblIsValid.Text = "True"
         Else
             lblmsg.Text = String.Empty
-            IsRegistered = False
             lblIsValid.Text = "False"
         End If
         If Me.GroupBoxFC.Visible = True Then
-            IsRegistered = True
             lblIsValid.Text = "True"
         End If
 
-        For Each aryFi In diar1
-            If UCase(aryFi.Name) = "FORM52ANNEXURE1.XML" Then
-                RetStr1 = String.Empty
+        For Each fiFile In arrFiObjects
+            If UCase(fiFile.Name) = "FORM52ANNEXURE1.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure1", "Form LII Annexure 1", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure1", "Form LII Annexure 1", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE2.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE2.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure2", "Form LII Annexure 2", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure2", "Form LII Annexure 2", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE3.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE3.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure3", "Form LII Annexure 3", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure3", "Form LII Annexure 3", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE4.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE4.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure4", "Form LII Annexure 4", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure4", "Form LII Annexure 4", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE5.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE5.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5", "Form LII Annexure 5", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5", "Form LII Annexure 5", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE5A.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE5A.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5a", "Form LII Annexure 5a", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure5a", "Form LII Annexure 5a", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE6.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE6.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure6", "Form LII Annexure 6", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure6", "Form LII Annexure 6", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE7.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE7.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure7", "Form LII Annexure 7", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure7", "Form LII Annexure 7", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE8A.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE8A.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8a", "Form LII Annexure 8a", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8a", "Form LII Annexure 8a", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE8B.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE8B.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8b", "Form LII Annexure 8b", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8b", "Form LII Annexure 8b", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURE8C.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE8C.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8c", "Form LII Annexure 8c", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8c", "Form LII Annexure 8c", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
 
-            If UCase(aryFi.Name) = "FORM52ANNEXURE8D.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURE8D.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8d", "Form LII Annexure 8d", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52Annexure8d", "Form LII Annexure 8d", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXUREA.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXUREA.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureA", "Form LII Annexure A", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureA", "Form LII Annexure A", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXUREB.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXUREB.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureB", "Form LII Annexure B", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureB", "Form LII Annexure B", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXUREC.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXUREC.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureC", "Form LII Annexure C", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureC", "Form LII Annexure C", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXURED.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXURED.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureD", "Form LII Annexure D", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureD", "Form LII Annexure D", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52ANNEXUREE.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52ANNEXUREE.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureE", "Form LII Annexure E", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52AnnexureE", "Form LII Annexure E", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52COMMAGENT.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52COMMAGENT.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52CommAgent", "Form LII Comm Agent", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52CommAgent", "Form LII Comm Agent", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
-            If UCase(aryFi.Name) = "FORM52BRANCHDETAIL.XML" Then
-                RetStr1 = String.Empty
+            If UCase(fiFile.Name) = "FORM52BRANCHDETAIL.XML" Then
                 XMLDoc = New Xml.XmlDocument()
-                XMLDoc.Load(aryFi.FullName)
-                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52BranchDetail", "Form LII Branch Detail", ToolVersion, IsSigned, ThumbPrint, HashingAlgorithm, SerialNo)
+                XMLDoc.Load(fiFile.FullName)
+                txtmsg1.Text = txtmsg1.Text & UploadXMLFiles(XMLDoc, Trim(txtURcpt.Text), Trim(txtUPwd.Text), "LOADFORM52XMLFILE", "Form52BranchDetail", "Form LII Branch Detail", ToolVersion, IsSigned, ThumbPrint, SubjectName, SerialNo)
             End If
         Next
         lblIsValid.Text = "False"
@@ -209,7 +167,7 @@ Partial Public Class MenuPage
     Public Function UploadXMLFiles(ByVal XMLDOC As Xml.XmlDocument, ByVal RcptNo As String, ByVal DealerPWD As String, ByVal TableName As String, ByVal ColumnName As String, ByVal SheetName As String, ByVal ToolVersion As String, ByVal IsDigitallySigned As Boolean, ByVal ThumbPrint As String, ByVal CN As String, ByVal SerialNo As String) As String
 
         Dim RetMsg As String = String.Empty
-        Dim Filename As String = String.Empty
+        Dim DealerTin As String = String.Empty
         Dim HashKey As String = ""
         Dim NewRetStr As String
         Dim SaltKey As String
@@ -222,8 +180,8 @@ Partial Public Class MenuPage
             SaltKey = RandomNumber(100000, 999999)
 
             If (lblIsValid.Text = "False") Or IsValid = False Then
-                Filename = xmlNodeList(0).ChildNodes(0).InnerText.Trim
-                HashKey = UCase(GetMD5Hash(LCase(GetMD5Hash(IIf(String.IsNullOrEmpty(DealerPWD), "", DealerPWD) & Filename)) & SaltKey))
+                DealerTin = xmlNodeList(0).ChildNodes(0).InnerText.Trim
+                HashKey = UCase(GetMD5Hash(LCase(GetMD5Hash(IIf(String.IsNullOrEmpty(DealerPWD), "", DealerPWD) & DealerTin)) & SaltKey))
 
                 If GroupBoxFC.Visible = True Then
                     HashKey = UCase(GetMD5Hash(LCase(GetMD5Hash(txtFCUP_UserId.Text & txtFCUP_Pwd.Text)) & SaltKey))
@@ -252,24 +210,18 @@ Partial Public Class MenuPage
 
     Public Function GetCertificateItems() As List(Of ListItem)
         Dim AllItems = New List(Of ListItem)()
-        Dim csCert As New CAPICOM.Certificate()
         Dim csStore As New CAPICOM.Store()
-        Dim Pends = New List(Of ListItem)()
-        Dim str As String
+        Dim SubjectName As String
         Dim ThumbPrint As String
         Dim SerialNo As String
         AllItems.Add(New ListItem(0, "Select"))
         csStore.Open(CAPICOM.CAPICOM_STORE_LOCATION.CAPICOM_CURRENT_USER_STORE, "My", CAPICOM.CAPICOM_STORE_OPEN_MODE.CAPICOM_STORE_OPEN_READ_ONLY)
 
         For Each cert As CAPICOM.Certificate In csStore.Certificates
-            str = String.Empty
-            ThumbPrint = String.Empty
-            SerialNo = String.Empty
-            csCert = cert
-            str = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
+            SubjectName = cert.GetInfo(CAPICOM.CAPICOM_CERT_INFO_TYPE.CAPICOM_CERT_INFO_SUBJECT_SIMPLE_NAME)
             ThumbPrint = cert.Thumbprint.ToString()
             SerialNo = cert.SerialNumber()
-            AllItems.Add(New ListItem(SerialNo & "," & ThumbPrint, str))
+            AllItems.Add(New ListItem(SerialNo & "," & ThumbPrint, SubjectName))
         Next
         csStore.Close()
         GetCertificateItems = AllItems
