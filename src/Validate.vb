@@ -321,7 +321,6 @@ Module Validate
 
                     RowValue = String.Empty
 
-                    Dim TempRecord As Integer = 0
                     ' ErrorMessage collects every message for one cell and is cleared before the
                     ' next cell.
                     ErrorMessage = String.Empty
@@ -583,7 +582,6 @@ Module Validate
             For RowNumber = 0 To DTab.Rows.Count - 1
 
                 RowValue = String.Empty
-                Dim TempRecord As Integer = 0
                 ErrorMessage = String.Empty
 
                 RowValue = Trim(IIf(IsDBNull(DTab.Rows(RowNumber).Item(1)), "", DTab.Rows(RowNumber).Item(1)))
@@ -719,7 +717,6 @@ Module Validate
             For RowNumber = 0 To DTab.Rows.Count - 1
 
                 RowValue = String.Empty
-                Dim TempRecord As Integer = 0
                 ErrorMessage = String.Empty
 
                 ' Rows beyond the column lists are neither validated nor written to the XML.
@@ -946,7 +943,6 @@ Module Validate
 
                     RowValue = String.Empty
 
-                    Dim TempRecord As Integer = 0
                     ErrorMessage = String.Empty
 
                     If RowNumber = 0 Then
@@ -1647,7 +1643,6 @@ Module Validate
     ''' error at Rows(0) instead of returning False.
     ''' </summary>
     Public Function ChkValidExcelFile(ByVal file As String, ByVal Sheet As String, ByVal ColumnIndex As Integer) As Boolean
-        Dim str = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & file & ";Extended Properties=""Excel 12.0 Xml;MaxScanRows=0;HDR=YES;IMEX=1;"";Persist Security Info=False"
         Dim oconn As OleDb.OleDbConnection = New OleDb.OleDbConnection
         Dim ocmd As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim oda As OleDbDataAdapter = New OleDb.OleDbDataAdapter
@@ -1766,7 +1761,6 @@ Module Validate
         Dim strMessage As String = String.Empty
         Dim DS As New DataSet
         Dim DTMain As New DataTable
-        Dim DTAnnx1E As New DataTable
         Dim DTAnnx1 As New DataTable
         Dim DTAnnx2 As New DataTable
         Dim DTAnnx3 As New DataTable
@@ -1783,17 +1777,15 @@ Module Validate
         Dim DTAnnxB As New DataTable
         Dim DTAnnxC As New DataTable
         Dim DTAnnxD As New DataTable
+        Dim DTAnnxE As New DataTable
         Dim DTCommAgent As New DataTable
         Dim DTBranchDetail As New DataTable
         Dim DirXMLFile As DirectoryInfo = New DirectoryInfo(Trim(XMLPath))
         Dim FileXML As FileInfo() = DirXMLFile.GetFiles("*.xml")
-        Dim SckFlag As Boolean = True
+        Dim AllSheetsMatch As Boolean = True
         Dim XMLFile As FileInfo
-        Dim AssessmentYearMain As String = String.Empty
         Dim DealerTinMain As String = String.Empty
-        ' The table variables are offset by one from the file names. DTAnnx1E holds Annexure1,
-        ' DTAnnx1 holds Annexure2, and so on up to DTAnnxD, which holds AnnexureE. The messages
-        ' below name each sheet by its file, not by its variable.
+        Dim AssessmentYearMain As String = String.Empty
         For Each XMLFile In FileXML
             If UCase(XMLFile.Name) = UCase("Form52MainForm.XML") Then
                 DS = New DataSet
@@ -1809,119 +1801,119 @@ Module Validate
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure1.xml")
-                DTAnnx1E = DS.Tables(0).Copy
+                DTAnnx1 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure2.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure2.xml")
-                DTAnnx1 = DS.Tables(0).Copy
+                DTAnnx2 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure3.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure3.xml")
-                DTAnnx2 = DS.Tables(0).Copy
+                DTAnnx3 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure4.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure4.xml")
-                DTAnnx3 = DS.Tables(0).Copy
+                DTAnnx4 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure5.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure5.xml")
-                DTAnnx4 = DS.Tables(0).Copy
+                DTAnnx5 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure5a.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure5a.xml")
-                DTAnnx5 = DS.Tables(0).Copy
+                DTAnnx5a = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure6.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure6.xml")
-                DTAnnx5a = DS.Tables(0).Copy
+                DTAnnx6 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure7.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure7.xml")
-                DTAnnx6 = DS.Tables(0).Copy
+                DTAnnx7 = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure8a.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure8a.xml")
-                DTAnnx7 = DS.Tables(0).Copy
+                DTAnnx8a = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure8b.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure8b.xml")
-                DTAnnx8a = DS.Tables(0).Copy
+                DTAnnx8b = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure8c.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure8c.xml")
-                DTAnnx8b = DS.Tables(0).Copy
+                DTAnnx8c = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52Annexure8d.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52Annexure8d.xml")
-                DTAnnx8c = DS.Tables(0).Copy
+                DTAnnx8d = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52AnnexureA.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52AnnexureA.xml")
-                DTAnnx8d = DS.Tables(0).Copy
+                DTAnnxA = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52AnnexureB.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52AnnexureB.xml")
-                DTAnnxA = DS.Tables(0).Copy
+                DTAnnxB = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52AnnexureC.XML") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52AnnexureC.xml")
-                DTAnnxB = DS.Tables(0).Copy
+                DTAnnxC = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52AnnexureD.xml") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52AnnexureD.xml")
-                DTAnnxC = DS.Tables(0).Copy
+                DTAnnxD = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52AnnexureE.xml") Then
                 DS = New DataSet
                 DS.Clear()
                 DS.Dispose()
                 DS.ReadXml(XMLPath & "\Form52AnnexureE.xml")
-                DTAnnxD = DS.Tables(0).Copy
+                DTAnnxE = DS.Tables(0).Copy
             End If
             If UCase(XMLFile.Name) = UCase("Form52CommAgent.xml") Then
                 DS = New DataSet
@@ -1943,142 +1935,142 @@ Module Validate
         If DTMain.Rows.Count = 0 Then
             strMessage = strMessage & ">> Main Form is Mandatory to upload" & vbCrLf
             MsgBox(strMessage)
-            SckFlag = False
+            AllSheetsMatch = False
         End If
         If DTMain.Rows.Count > 0 Then
             ' The main form values are trimmed, but the annexure values below are compared as
             ' read.
-            AssessmentYearMain = Trim(DTMain.Rows(0).Item(0).ToString)
-            DealerTinMain = Trim(DTMain.Rows(0).Item(1).ToString)
-        End If
-        If DTAnnx1E.Rows.Count > 0 Then
-            ' A difference in either column fails the sheet, with one message per sheet.
-            If Not DTAnnx1E.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx1E.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure1 Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
-            End If
+            DealerTinMain = Trim(DTMain.Rows(0).Item(0).ToString)
+            AssessmentYearMain = Trim(DTMain.Rows(0).Item(1).ToString)
         End If
         If DTAnnx1.Rows.Count > 0 Then
-            If Not DTAnnx1.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx1.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure2  Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            ' A difference in either column fails the sheet, with one message per sheet.
+            If Not DTAnnx1.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx1.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure1 Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnx2.Rows.Count > 0 Then
-            If Not DTAnnx2.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx2.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year   in Annexure-3 Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx2.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx2.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure2  Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnx3.Rows.Count > 0 Then
-            If Not DTAnnx3.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx3.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-4 Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx3.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx3.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year   in Annexure-3 Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnx4.Rows.Count > 0 Then
-            If Not DTAnnx4.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx4.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-5 Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx4.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx4.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-4 Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
-
         If DTAnnx5.Rows.Count > 0 Then
-            If Not DTAnnx5.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx5.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-5a Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx5.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx5.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-5 Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
 
         If DTAnnx5a.Rows.Count > 0 Then
-            If Not DTAnnx5a.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx5a.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-6 Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
-            End If
-        End If
-        If DTAnnx6.Rows.Count > 0 Then
-            If Not DTAnnx6.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx6.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-7 Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
-            End If
-        End If
-        If DTAnnx7.Rows.Count > 0 Then
-            If Not DTAnnx7.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx7.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-8a Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx5a.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx5a.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-5a Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
 
+        If DTAnnx6.Rows.Count > 0 Then
+            If Not DTAnnx6.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx6.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-6 Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
+            End If
+        End If
+        If DTAnnx7.Rows.Count > 0 Then
+            If Not DTAnnx7.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx7.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-7 Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
+            End If
+        End If
         If DTAnnx8a.Rows.Count > 0 Then
-            If Not DTAnnx8a.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx8a.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-8b Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx8a.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx8a.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-8a Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
 
         If DTAnnx8b.Rows.Count > 0 Then
-            If Not DTAnnx8b.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx8b.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-8c Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx8b.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx8b.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-8b Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
 
         If DTAnnx8c.Rows.Count > 0 Then
-            If Not DTAnnx8c.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx8c.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-8d Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx8c.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx8c.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year in Annexure-8c Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
+
         If DTAnnx8d.Rows.Count > 0 Then
-            If Not DTAnnx8d.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnx8d.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-A Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnx8d.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnx8d.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-8d Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnxA.Rows.Count > 0 Then
-            If Not DTAnnxA.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnxA.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-B Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnxA.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnxA.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-A Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnxB.Rows.Count > 0 Then
-            If Not DTAnnxB.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnxB.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-C Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnxB.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnxB.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-B Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnxC.Rows.Count > 0 Then
-            If Not DTAnnxC.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnxC.Rows(0).Item(1).ToString = DealerTinMain Then
-                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-D Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+            If Not DTAnnxC.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnxC.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-C Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
             End If
         End If
         If DTAnnxD.Rows.Count > 0 Then
-            If Not DTAnnxD.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTAnnxD.Rows(0).Item(1).ToString = DealerTinMain Then
+            If Not DTAnnxD.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnxD.Rows(0).Item(1).ToString = AssessmentYearMain Then
+                strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-D Sheet does not Match with Main Form." & vbCrLf
+                AllSheetsMatch = False
+            End If
+        End If
+        If DTAnnxE.Rows.Count > 0 Then
+            If Not DTAnnxE.Rows(0).Item(0).ToString = DealerTinMain Or Not DTAnnxE.Rows(0).Item(1).ToString = AssessmentYearMain Then
                 strMessage = strMessage & ">> Tin Number/Assessment Year  in Annexure-E Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+                AllSheetsMatch = False
             End If
         End If
         If DTCommAgent.Rows.Count > 0 Then
-            If Not DTCommAgent.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTCommAgent.Rows(0).Item(1).ToString = DealerTinMain Then
+            If Not DTCommAgent.Rows(0).Item(0).ToString = DealerTinMain Or Not DTCommAgent.Rows(0).Item(1).ToString = AssessmentYearMain Then
                 strMessage = strMessage & ">> Tin Number/Assessment Year in CommAgent Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+                AllSheetsMatch = False
             End If
         End If
         If DTBranchDetail.Rows.Count > 0 Then
-            If Not DTBranchDetail.Rows(0).Item(0).ToString = AssessmentYearMain Or Not DTBranchDetail.Rows(0).Item(1).ToString = DealerTinMain Then
+            If Not DTBranchDetail.Rows(0).Item(0).ToString = DealerTinMain Or Not DTBranchDetail.Rows(0).Item(1).ToString = AssessmentYearMain Then
                 strMessage = strMessage & ">> Tin Number/Assessment Year in BranchDetail Sheet does not Match with Main Form." & vbCrLf
-                SckFlag = False
+                AllSheetsMatch = False
             End If
         End If
         ' Any message fails the whole set, and all findings are shown together in one box.
         If Len(Trim(strMessage)) > 0 Then
             strMessage = strMessage & "Please Rectify these Errors,Validate and Create ZIP's Again and then try to Upload Files"
             MsgBox(strMessage)
-            SckFlag = False
+            AllSheetsMatch = False
         End If
 
-        Return SckFlag
+        Return AllSheetsMatch
     End Function
 #End Region
 
