@@ -141,13 +141,13 @@ Public Class GridData
 
                     ' The four lists are created fresh inside each Case, so no entries carry over
                     ' from another sheet or an earlier click.
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Date")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Date")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -172,7 +172,7 @@ Public Class GridData
                     ' In both branches the grid is rebound to the validated copy. Binding to a new
                     ' table replaces the grid rows, so colours from an earlier run are dropped
                     ' before the new highlights are painted.
-                    If Not ChkMainForm(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not ChkMainForm(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -186,18 +186,18 @@ Public Class GridData
 
                 Case "Annexure_1"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -235,7 +235,7 @@ Public Class GridData
 
                     RowErrAnnx1.Clear()
                     ColErrAnnx1.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -249,14 +249,14 @@ Public Class GridData
 
                 Case "Annexure_2"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -283,7 +283,7 @@ Public Class GridData
 
                     RowErrAnnx2.Clear()
                     ColErrAnnx2.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -300,14 +300,14 @@ Public Class GridData
                 ' and column names.
                 Case "Annexure_3"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -333,7 +333,7 @@ Public Class GridData
 
                     RowErrAnnx3.Clear()
                     ColErrAnnx3.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -347,15 +347,15 @@ Public Class GridData
 
                 Case "Annexure_4"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -383,7 +383,7 @@ Public Class GridData
 
                     RowErrAnnx4.Clear()
                     ColErrAnnx4.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -397,15 +397,15 @@ Public Class GridData
 
                 Case "Annexure_5"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("VatOrNonVat")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("VatOrNonVat")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -433,7 +433,7 @@ Public Class GridData
 
                     RowErrAnnx5.Clear()
                     ColErrAnnx5.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -447,14 +447,14 @@ Public Class GridData
 
                 Case "Annexure_5a"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -479,7 +479,7 @@ Public Class GridData
 
                     RowErrAnnx5a.Clear()
                     ColErrAnnx5a.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -493,13 +493,13 @@ Public Class GridData
 
                 Case "Annexure_6"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
                    
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -521,7 +521,7 @@ Public Class GridData
                    
                     RowErrAnnx6.Clear()
                     ColErrAnnx6.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -536,13 +536,13 @@ Public Class GridData
 
                 Case "Annexure_7"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -565,7 +565,7 @@ Public Class GridData
 
                     RowErrAnnx7.Clear()
                     ColErrAnnx7.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -579,17 +579,17 @@ Public Class GridData
 
                 Case "Annexure_8a"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -623,7 +623,7 @@ Public Class GridData
 
                     RowErrAnnx8a.Clear()
                     ColErrAnnx8a.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -637,15 +637,15 @@ Public Class GridData
 
                 Case "Annexure_8b"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Date")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Date")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -674,7 +674,7 @@ Public Class GridData
 
                     RowErrAnnx8b.Clear()
                     ColErrAnnx8b.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -688,14 +688,14 @@ Public Class GridData
 
                 Case "Annexure_8c"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
                     
 
                     lstSize.Add("11")
@@ -722,7 +722,7 @@ Public Class GridData
 
                     RowErrAnnx8c.Clear()
                     ColErrAnnx8c.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -736,13 +736,13 @@ Public Class GridData
 
                 Case "Annexure_8d"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
                   
 
                     lstSize.Add("11")
@@ -765,7 +765,7 @@ Public Class GridData
 
                     RowErrAnnx8d.Clear()
                     ColErrAnnx8d.Clear()
-                    If Not ChkAnnx8d(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not ChkAnnx8d(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -780,16 +780,16 @@ Public Class GridData
 
                 Case "Annexure_a"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -820,7 +820,7 @@ Public Class GridData
 
                     RowErrAnnxA.Clear()
                     ColErrAnnxA.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -834,16 +834,16 @@ Public Class GridData
 
                 Case "Annexure_b"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -875,7 +875,7 @@ Public Class GridData
 
                     RowErrAnnxB.Clear()
                     ColErrAnnxB.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -890,20 +890,20 @@ Public Class GridData
                 Case "Annexure_c"
 
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
                     ' STin is the tag for a second TIN column in the row, kept apart from the
                     ' dealer's own TIN tag. It uses the same length of 11.
-                    lstFieldName.Add("STin")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("STin")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -940,7 +940,7 @@ Public Class GridData
 
                     RowErrAnnxC.Clear()
                     ColErrAnnxC.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -954,18 +954,18 @@ Public Class GridData
 
                 Case "Annexure_d"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("STin")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Date")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("STin")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Date")
 
 
                     lstSize.Add("11")
@@ -1003,7 +1003,7 @@ Public Class GridData
 
                     RowErrAnnxD.Clear()
                     ColErrAnnxD.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -1018,18 +1018,18 @@ Public Class GridData
                 Case "Annexure_e"
 
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("STin")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Number")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("STin")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Number")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -1066,7 +1066,7 @@ Public Class GridData
 
                     RowErrAnnxE.Clear()
                     ColErrAnnxE.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -1080,15 +1080,15 @@ Public Class GridData
 
                 Case "CommAgent"
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Date")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("Number")
-                    lstFieldName.Add("SaleOrPurchase")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Date")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("Number")
+                    lstFieldType.Add("SaleOrPurchase")
 
 
                     lstSize.Add("11")
@@ -1118,7 +1118,7 @@ Public Class GridData
 
                     RowErrCommAgent.Clear()
                     ColErrCommAgent.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
@@ -1134,12 +1134,12 @@ Public Class GridData
                 Case "Branch_Detail"
 
 
-                    Dim lstFieldName, lstSize, lstErrName, lstDtFieldname As New ArrayList
+                    Dim lstFieldType, lstSize, lstErrName, lstDtFieldname As New ArrayList
 
-                    lstFieldName.Add("TIN")
-                    lstFieldName.Add("AYear")
-                    lstFieldName.Add("Char")
-                    lstFieldName.Add("Char")
+                    lstFieldType.Add("TIN")
+                    lstFieldType.Add("AYear")
+                    lstFieldType.Add("Char")
+                    lstFieldType.Add("Char")
 
                     lstSize.Add("11")
                     lstSize.Add("9")
@@ -1158,7 +1158,7 @@ Public Class GridData
 
                     RowErrBranchDetail.Clear()
                     ColErrBranchDetail.Clear()
-                    If Not CheckGridValues(dtab, lstFieldName, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
+                    If Not CheckGridValues(dtab, lstFieldType, lstSize, lstErrName, lstDtFieldname, SheetName, DIRName.ToString) Then
                         lblErr.Text = "Error Found.Please refer to error file at " + DIRName.ToString + "\Form52Errors"
                         lblErr.ForeColor = Color.Red
                         lblErr.Visible = True
