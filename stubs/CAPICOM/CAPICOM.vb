@@ -54,9 +54,6 @@ End Class
 Public Class Certificate
     Private ReadOnly Cert As X509Certificate2
 
-    Public Sub New()
-    End Sub
-
     Friend Sub New(ByVal Cert As X509Certificate2)
         Me.Cert = Cert
     End Sub
